@@ -1,0 +1,5 @@
+Namespace Geral
+    Public Class Documento
+        Public Property Conteudo As Byte()
+    End Class
+End Namespace
