@@ -24,4 +24,8 @@ Public Class FrmMenu
         novoFrm.Show()
 
     End Sub
+
+    Private Sub SairToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SairToolStripMenuItem.Click
+        Me.Close()
+    End Sub
 End Class

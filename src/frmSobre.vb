@@ -1,0 +1,2 @@
+Public Class frmSobre
+End Class
