@@ -16,7 +16,7 @@ Public Class frmCarregar
             Dim strSQL As String = "Select id, nome from Documentos"
 
             _conexao = New SqlConnection
-            _conexao.ConnectionString = "Data Source=(localdb)\v11.0;Initial Catalog=Gedoc;Integrated Security=True"
+            _conexao.ConnectionString = ConfigurationManager.ConnectionStrings("Gedoc").ConnectionString
 
             Dim comando As New SqlCommand(strSQL, _conexao)
             Dim da As New SqlDataAdapter(comando)
@@ -78,7 +78,7 @@ Public Class frmCarregar
             Dim strSQL As String = "Select conteudo from Documentos where id = @id"
 
             _conexao = New SqlConnection
-            _conexao.ConnectionString = "Data Source=(localdb)\v11.0;Initial Catalog=Gedoc;Integrated Security=True"
+            _conexao.ConnectionString = ConfigurationManager.ConnectionStrings("Gedoc").ConnectionString
 
             Dim comando As New SqlCommand(strSQL, _conexao)
             comando.Parameters.AddWithValue("@id", Convert.ToInt32(lblID.Text))
