@@ -1,0 +1,5 @@
+CREATE TABLE Documentos (
+    id INTEGER IDENTITY(1,1) PRIMARY KEY,
+    nome NVARCHAR(260) NOT NULL,
+    conteudo VARBINARY(MAX) NOT NULL
+)
