@@ -55,7 +55,7 @@ Public Class frmCarregar
 
                 Dim caminho As String = Path.Combine(Directory.GetCurrentDirectory(), Path.GetFileName(txtDocumento.Text))
 
-                Using fs As New FileStream(caminho, FileMode.OpenOrCreate, FileAccess.Write)
+                Using fs As New FileStream(caminho, FileMode.Create, FileAccess.Write)
 
                     fs.Write(_documento.Conteudo, 0, _documento.Conteudo.Length)
                     fs.Flush()
