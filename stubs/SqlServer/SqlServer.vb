@@ -61,8 +61,8 @@ Module SqlServer
             sql = Encoding.Unicode.GetString(pedido, p, pedido.Length - p)
         Else ' RPC sp_executesql: statement, declarations, then the parameters
             p += 6
-            For i = 0 To Integer.MaxValue
-                If p >= pedido.Length Then Exit For
+            Dim i = 0
+            Do While p < pedido.Length
                 Dim nome = Encoding.Unicode.GetString(pedido, p + 1, pedido(p) * 2)
                 p += 2 + pedido(p) * 2
                 Dim valor = LerValor(pedido, p)
@@ -71,24 +71,21 @@ Module SqlServer
                 ElseIf i > 1 Then
                     comando.Parameters.AddWithValue(nome, valor)
                 End If
-            Next
+                i += 1
+            Loop
         End If
         comando.CommandText = Traduzir(sql)
         Try
             Using r = comando.ExecuteReader()
                 If r.FieldCount = 0 Then Fim(w, &H10, r.RecordsAffected) : Return
                 ' Types from the table's columns, else from the first row's values
-                Dim tipos = Enumerable.Range(0, r.FieldCount).Select(Function(c) r.GetDataTypeName(c).ToUpper()).ToList()
+                Dim tipos = Enumerable.Range(0, r.FieldCount).Select(Function(c) r.GetDataTypeName(c).ToUpper()).Select(
+                    Function(d) If(d.Contains("INT"), New Byte() {&H26, 4}, If(d.Contains("BIN") OrElse d = "BLOB",
+                        New Byte() {&HA5, &HFF, &HFF}, New Byte() {&HE7, &HFF, &HFF, 9, 4, &HD0, 0, &H34}))).ToList()
                 w.Write(CByte(&H81)) : w.Write(CShort(r.FieldCount))
                 For c = 0 To r.FieldCount - 1
                     w.Write(0) : w.Write(CShort(1))
-                    If tipos(c).Contains("INT") Then
-                        w.Write(New Byte() {&H26, 4})
-                    ElseIf tipos(c).Contains("BIN") OrElse tipos(c) = "BLOB" Then
-                        w.Write(New Byte() {&HA5, &HFF, &HFF})
-                    Else
-                        w.Write(New Byte() {&HE7, &HFF, &HFF, 9, 4, &HD0, 0, &H34})
-                    End If
+                    w.Write(tipos(c))
                     Dim nome = Encoding.Unicode.GetBytes(r.GetName(c))
                     w.Write(CByte(nome.Length \ 2)) : w.Write(nome)
                 Next
@@ -97,7 +94,7 @@ Module SqlServer
                     w.Write(CByte(&HD1))
                     For c = 0 To r.FieldCount - 1
                         Dim v = r.GetValue(c)
-                        If tipos(c).Contains("INT") Then
+                        If tipos(c)(0) = &H26 Then
                             If IsDBNull(v) Then w.Write(CByte(0)) Else w.Write(CByte(4)) : w.Write(CInt(v))
                         ElseIf IsDBNull(v) Then
                             w.Write(-1L)
