@@ -38,6 +38,7 @@ Public Class frmCarregar
             _documento = New Geral.Documento
 
             _documento.Conteudo = RecuperarDocumento()
+            If _documento.Conteudo Is Nothing Then Exit Sub
 
             Dim infoFiInfo As New FileInfo(txtDocumento.Text)
 
