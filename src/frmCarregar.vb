@@ -42,7 +42,7 @@ Public Class frmCarregar
 
             Dim infoFiInfo As New FileInfo(txtDocumento.Text)
 
-            Dim ext As String = infoFiInfo.Extension
+            Dim ext As String = infoFiInfo.Extension.ToLower()
 
             Dim ms As New MemoryStream(_documento.Conteudo)
 
