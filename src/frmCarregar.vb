@@ -50,7 +50,9 @@ Public Class frmCarregar
 
 
             If imagumTxt.Contains(ext) Then
+                Dim imagemAnterior As System.Drawing.Image = picDocumento.Image
                 picDocumento.Image = System.Drawing.Image.FromStream(ms)
+                If imagemAnterior IsNot Nothing Then imagemAnterior.Dispose()
                 picDocumento.SizeMode = PictureBoxSizeMode.StretchImage
             Else
 
