@@ -87,7 +87,7 @@ Partial Class frmCarregar
         Me.lblID.Name = "lblID"
         Me.lblID.Size = New System.Drawing.Size(50, 24)
         Me.lblID.TabIndex = 5
-        Me.lblID.Text = "lblID"
+        Me.lblID.Text = "0"
         '
         'Label2
         '

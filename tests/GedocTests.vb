@@ -87,13 +87,9 @@ Public Class GedocTests
     End Sub
 
     <Fact>
-    Public Sub RecuperarDocumentoSemLinhaAvisaEDevolveNothing()
-        Dim menu = AbrirMenu()
-        menu.ExibirToolStripMenuItem.PerformClick()
-        Dim frm As Gedoc.frmCarregar = menu.ActiveMdiChild, conteudo As Byte() = {}
-        frm.lblID.Text = "0"
+    Public Sub RecuperarDocumentoSemLinhaEntradaAvisaEDevolveNothing()
+        Dim frm As New Gedoc.frmCarregar, conteudo As Byte() = {} ' no row entered yet, as with an empty list
         Assert.Equal(1, FecharMensagens(Sub() conteudo = frm.RecuperarDocumento()))
         Assert.Null(conteudo)
-        menu.Close()
     End Sub
 End Class
