@@ -40,16 +40,16 @@ Public Class frmCarregar
             _documento.Conteudo = RecuperarDocumento()
             If _documento.Conteudo Is Nothing Then Exit Sub
 
-            Dim infoFiInfo As New FileInfo(txtDocumento.Text)
+            Dim infoArquivo As New FileInfo(txtDocumento.Text)
 
-            Dim ext As String = infoFiInfo.Extension.ToLower()
+            Dim ext As String = infoArquivo.Extension.ToLower()
 
             Dim ms As New MemoryStream(_documento.Conteudo)
 
-            Dim imagumTxt As List(Of String) = New List(Of String)({".jpg", ".bmp", ".png", ".gif"})
+            Dim extensoesImagem As List(Of String) = New List(Of String)({".jpg", ".bmp", ".png", ".gif"})
 
 
-            If imagumTxt.Contains(ext) Then
+            If extensoesImagem.Contains(ext) Then
                 Dim imagemAnterior As System.Drawing.Image = picDocumento.Image
                 picDocumento.Image = System.Drawing.Image.FromStream(ms)
                 If imagemAnterior IsNot Nothing Then imagemAnterior.Dispose()
