@@ -20,9 +20,9 @@ Public Class frmCarregar
 
             Dim comando As New SqlCommand(strSQL, _conexao)
             Dim da As New SqlDataAdapter(comando)
-            Dim DS As New DataTable
-            da.Fill(DS)
-            dgvDocumentos.DataSource = DS
+            Dim dt As New DataTable
+            da.Fill(dt)
+            dgvDocumentos.DataSource = dt
 
         Catch ex As Exception
             Throw ex
@@ -86,11 +86,11 @@ Public Class frmCarregar
             Dim comando As New SqlCommand(strSQL, _conexao)
             comando.Parameters.AddWithValue("@id", Convert.ToInt32(lblID.Text))
             Dim da As New SqlDataAdapter(comando)
-            Dim DS As New DataTable
-            da.Fill(DS)
+            Dim dt As New DataTable
+            da.Fill(dt)
 
-            If DS.Rows.Count > 0 Then
-                Return CType(DS.Rows(0)("Conteudo"), Byte())
+            If dt.Rows.Count > 0 Then
+                Return CType(dt.Rows(0)("Conteudo"), Byte())
             Else
                 MessageBox.Show("Arquivo não localizado!")
                 Return Nothing
